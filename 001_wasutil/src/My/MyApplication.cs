@@ -1,0 +1,17 @@
+using System.ComponentModel;
+using System.Diagnostics;
+
+namespace was.util.My
+{
+
+    [EditorBrowsable(EditorBrowsableState.Never)]
+    [System.CodeDom.Compiler.GeneratedCode("MyTemplate", "8.0.0.0")]
+    internal class MyApplication : Microsoft.VisualBasic.ApplicationServices.ApplicationBase
+    {
+
+        [DebuggerNonUserCode]
+        public MyApplication()
+        {
+        }
+    }
+}
