@@ -114,8 +114,8 @@ Public Class wert_geld_in_x_jahren
         If TextBox3.Text < 0 Then
             MsgBox("Bitte geben Sie sinnvolle Werte ein !", vbCritical)
 
-            TextBox5.BackColor = Color.Silver
-            TextBox5.Focus()
+            TextBox3.BackColor = Color.Silver
+            TextBox3.Focus()
             Exit Sub
         End If
 

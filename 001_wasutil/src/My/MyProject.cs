@@ -3,6 +3,7 @@ using System.ComponentModel;
 using System.Diagnostics;
 using System.Runtime.CompilerServices;
 using Microsoft.VisualBasic;
+using MyServices = Microsoft.VisualBasic.MyServices;
 
 namespace was.util.My
 {
