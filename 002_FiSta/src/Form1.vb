@@ -219,7 +219,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim vom_form_supportanfrage As New supportanfrage
+        Dim vom_form_supportanfrage As New fp_helpline
         Me.Opacity = 0.4
         vom_form_supportanfrage.ShowDialog()
         vom_form_supportanfrage = Nothing

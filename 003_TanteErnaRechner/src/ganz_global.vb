@@ -22,8 +22,8 @@ Module ganz_global
 
     'es müssen beide Programme dieselben Schlüssel nutzen
 
-    Public Const crypt_key As String = "<CRYPT_KEY_BASE64>"
-    Public Const crypt_iv As String = "<CRYPT_IV_BASE64>"
+    Public Const crypt_key As String = "REPLACEWITHBASE64TRIPLEDESKEY000"
+    Public Const crypt_iv As String = "REPLACEIVAA="
     Public Const verschluesseln As Boolean = True
 
     Public ds_version As DataSet

@@ -17,7 +17,8 @@ Module Bedienung
                                          meldungen.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                                          f.DialogResult = antwort
                                      ElseIf fenster IsNot Nothing Then
-                                         fenster(f)
+                                         ' Erst nach diesem Tick, damit der Timer auch Meldungen des Fensters beantwortet.
+                                         f.BeginInvoke(New Action(Sub() fenster(f)))
                                      Else
                                          f.Close()
                                      End If
@@ -31,4 +32,19 @@ Module Bedienung
         End Try
         Return meldungen
     End Function
+
+    ''' <summary>Löst ein Ereignis aus, das ein Anwender auslöst, etwa "Click" oder "Leave".</summary>
+    Public Sub Ausloesen(ByVal c As Control, ByVal ereignis As String)
+        GetType(Control).GetMethod("On" & ereignis, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Lässt die Nachrichtenschleife laufen, bis die Bedingung gilt, höchstens 20 Sekunden.</summary>
+    Public Sub Warten(ByVal bedingung As Func(Of Boolean))
+        Dim ende = Now.AddSeconds(20)
+        Do Until bedingung() OrElse Now > ende
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.True(bedingung())
+    End Sub
 End Module

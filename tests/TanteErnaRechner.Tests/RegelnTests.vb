@@ -23,9 +23,7 @@ Public Class RegelnTests
         f.TextBox2.Text = "2"
         f.TextBox3.Text = "-1"
         f.TextBox5.Text = "0"
-        ' Der Anwender verlässt das Jahresfeld.
-        Dim verlassen = GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Assert.Equal({"Bitte geben Sie sinnvolle Werte ein !"}, Bedienen(Sub() verlassen.Invoke(f.TextBox3, {EventArgs.Empty})))
+        Assert.Equal({"Bitte geben Sie sinnvolle Werte ein !"}, Bedienen(Sub() Ausloesen(f.TextBox3, "Leave")))
         Assert.Equal(Color.Silver, f.TextBox3.BackColor)
         Assert.Equal(Color.AliceBlue, f.TextBox5.BackColor)
         f.Close()
