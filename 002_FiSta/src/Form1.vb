@@ -596,7 +596,7 @@ Public Class Form1
                 Try
                     ds_Lmitteilungen.Tables(0).Rows(b).Delete()
                     ds_mitteilungen.Tables(0).Rows(x).Delete()
-                    ds_mitteilungen.WriteXml(daten_pfad & "lmitteilungen.zenbenor")
+                    ds_mitteilungen.WriteXml(daten_pfad & "Lmitteilungen.zenbenor")
                     datei_verschluesseln(daten_pfad & "Lmitteilungen.zenbenor")
                 Catch nache As Exception
                 End Try
@@ -613,7 +613,7 @@ Public Class Form1
 
             ds_Lmitteilungen.Tables(0).Rows(b).Item(2) = "Ja"
             ds_mitteilungen.Tables(0).Rows(x).Item(3) = "Ja"
-            ds_mitteilungen.WriteXml(daten_pfad & "lmitteilungen.zenbenor")
+            ds_mitteilungen.WriteXml(daten_pfad & "Lmitteilungen.zenbenor")
             datei_verschluesseln(daten_pfad & "Lmitteilungen.zenbenor")
             DataGridView1.AutoResizeColumns()
         End If

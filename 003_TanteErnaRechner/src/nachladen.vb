@@ -24,7 +24,11 @@ Public Class nachladen
 
         If angeklappt = True Then
 
-            Shell(pfad & "data\Install_StaFi.exe", AppWinStyle.NormalFocus)
+            Try
+                Process.Start(New ProcessStartInfo(pfad & "data\Install_StaFi.msi"))
+            Catch ex As Exception
+                historie("Fehler beim Start der Installation : " & ex.Message)
+            End Try
 
         Else
 

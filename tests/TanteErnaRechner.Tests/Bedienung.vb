@@ -38,6 +38,31 @@ Module Bedienung
         GetType(Control).GetMethod("On" & ereignis, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' Führt aus, was die Anwendung beendet (Application.Exit), wie im Programm: auf einem eigenen
+    ''' Thread mit einem Hauptfenster, dessen Nachrichtenschleife allein die Nachricht zum Beenden
+    ''' erhält. Ohne Hauptfenster träfe sie die Schleife, die als nächste auf dem ersten Thread läuft.
+    ''' </summary>
+    Public Sub Als_Anwendung(ByVal aktion As Action)
+        Dim fehler As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
+        Dim faden As New Threading.Thread(Sub()
+                                              Dim haupt As New Form
+                                              AddHandler haupt.Shown, Sub()
+                                                                          Try
+                                                                              aktion()
+                                                                          Catch ex As Exception
+                                                                              fehler = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
+                                                                          End Try
+                                                                          haupt.Close()
+                                                                      End Sub
+                                              Application.Run(haupt)
+                                          End Sub)
+        faden.SetApartmentState(Threading.ApartmentState.STA)
+        faden.Start()
+        Assert.True(faden.Join(TimeSpan.FromSeconds(60)))
+        fehler?.Throw()
+    End Sub
+
     ''' <summary>Lässt die Nachrichtenschleife laufen, bis die Bedingung gilt, höchstens 20 Sekunden.</summary>
     Public Sub Warten(ByVal bedingung As Func(Of Boolean))
         Dim ende = Now.AddSeconds(20)
