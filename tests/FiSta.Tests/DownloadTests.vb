@@ -8,8 +8,9 @@ Public Class DownloadTests
         "<Daten><Datum>01.12.2026</Datum><Überschrift>Neue Zinsen</Überschrift><GUID>g1</GUID></Daten>" &
         "<Daten><Datum>05.12.2026</Datum><Überschrift>Steuertipps</Überschrift><GUID>g2</GUID></Daten></NewDataSet>"
 
-    Protected Overrides Sub Finalize()
+    Public Overrides Sub Dispose()
         server.Dispose()
+        MyBase.Dispose()
     End Sub
 
     ''' <summary>Die lokale Liste der Mitteilungen, wie StaFi sie gespeichert hat.</summary>

@@ -41,7 +41,7 @@ Public MustInherit Class StaFiTest
         Return ds.Tables(0).Rows(0)
     End Function
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
         offen.ForEach(Sub(f) f.Dispose())
     End Sub
 End Class
