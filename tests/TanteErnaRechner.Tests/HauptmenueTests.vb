@@ -19,8 +19,12 @@ Public Class HauptmenueTests
         datei_verschluesseln(daten & "einstellungen.zenbenor")
 
         Dim geoeffnet As Form = Nothing
+        Dim merken As Action(Of Form) = Sub(f)
+                                            geoeffnet = f
+                                            f.Close()
+                                        End Sub
         Dim menue As New hauptmenue
-        Bedienen(Sub() menue.Show(), Sub(f) geoeffnet = f)
+        Bedienen(Sub() menue.Show(), merken)
         Assert.Null(geoeffnet)
         Assert.Equal(IO.Path.GetDirectoryName(GetType(hauptmenue).Assembly.Location) & "\", pfad)
         Assert.True(IO.Directory.Exists(pfad & "data"))
@@ -28,10 +32,7 @@ Public Class HauptmenueTests
         Assert.Equal("Ja", ds_einstellungen.Tables(0).Rows(0).Item(10))
 
         menue.ListBox1.SelectedIndex = 10
-        Bedienen(Sub() menue.Button1.PerformClick(), Sub(f)
-                                                         geoeffnet = f
-                                                         f.Close()
-                                                     End Sub)
+        Bedienen(Sub() menue.Button1.PerformClick(), merken)
         Assert.IsType(Of kredite_darlehen_und_hypotheken)(geoeffnet)
         Assert.Equal(3, parameter)
         menue.Close()
