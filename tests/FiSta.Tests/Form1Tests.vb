@@ -9,7 +9,8 @@ Public Class Form1Tests
         Assert.Equal(CurDir(), umland.les_wert("Programmpfad"))
         Assert.True(IO.File.Exists(ordner & "\einstellungen.zenbenor.wcf"))
         Assert.False(IO.File.Exists(ordner & "\einstellungen.zenbenor"))
-        Assert.Equal({"3.4.07", "Ja"}, {Gespeichert()(6), Gespeichert()(10)})
+        Dim zeile = Gespeichert()
+        Assert.Equal({"3.4.07", "Ja"}, {zeile(6), zeile(10)})
 
         Einstellungen(" ", " ", " ", " ", " ", "erna@example.org", "3.4.07", " ", " ", " ", "Ja")
         Starten()
