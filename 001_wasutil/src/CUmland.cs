@@ -100,9 +100,9 @@ namespace was.util
                 return true;
             try
             {
-                FileSystem.MkDir(Pfad + Anwendung);
+                Directory.CreateDirectory(Pfad + Anwendung);
                 if (_SubAnwendungVorhanden)
-                    FileSystem.MkDir(Pfad + Anwendung + "\\" + SubAnwendung);
+                    Directory.CreateDirectory(Pfad + Anwendung + "\\" + SubAnwendung);
             }
             catch (Exception ex)
             {

@@ -7,6 +7,10 @@ Public Class Form1Tests
         Dim umland As New was.util.CUmland("StaFi")
         Assert.True(IO.File.Exists(umland.Pfad & "StaFi\Umland.was.wcf"))
         Assert.Equal(CurDir(), umland.les_wert("Programmpfad"))
+        ' Eine Unteranwendung legt ihren Ordner im schon vorhandenen Ordner StaFi an.
+        Dim unter As New was.util.CUmland("StaFi", True, "Unter")
+        unter.schreib_wert("DatenPfad", ordner)
+        Assert.Equal(ordner, New was.util.CUmland("StaFi", True, "Unter").les_wert("DatenPfad"))
         Assert.True(IO.File.Exists(ordner & "\einstellungen.zenbenor.wcf"))
         Assert.False(IO.File.Exists(ordner & "\einstellungen.zenbenor"))
         Dim zeile = Gespeichert()
