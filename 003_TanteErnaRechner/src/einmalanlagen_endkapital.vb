@@ -206,6 +206,12 @@ Public Class einmalanlagen_endkapital
             TextBox5.Text = CStr(0)
         End If
 
+        If pruef_auf_num(TextBox3.Text, 1) = False Then
+            MsgBox("Bitte nur numerische und ganzzahlige Werte eingeben !")
+            TextBox3.BackColor = Color.Silver
+            Exit Sub
+        End If
+
         If CInt(TextBox3.Text) < 0 Then
             MsgBox("Negative Jahre macht gar keinen Sinn !")
             TextBox3.BackColor = Color.Silver
@@ -302,6 +308,12 @@ Public Class einmalanlagen_endkapital
 
         If Trim(TextBox5.Text) = "" Then
             TextBox5.Text = CStr(0)
+        End If
+
+        If pruef_auf_num(TextBox3.Text, 1) = False Then
+            MsgBox("Bitte nur numerische und ganzzahlige Werte eingeben !")
+            TextBox3.BackColor = Color.Silver
+            Exit Sub
         End If
 
         If CInt(TextBox3.Text) < 0 Then

@@ -269,17 +269,14 @@ Module funktionen
     Public Function anfkapital_einmal(ByVal endkapital As Double, ByVal mon As Integer, ByVal zinssatz As Double, ByVal zinsart As Integer) As Double 'gibt Anfangskapital zurueck = EndKapital/(1+Zinssatz%/100)^Laufzeit
 
         Dim akt_erg, akt_anfk, akt_anf As Double
-        Dim akt_jahre As Integer
+        Dim akt_takt As Integer 'Monate je Zinsgutschrift
         Dim akt_zins As Double 'Monatszins
         Dim akt_mon As Integer 'Monat
 
-        akt_jahre = CInt(mon / 12)
+        akt_takt = Choose(zinsart, 1, 3, 6, 12)
 
-        If akt_jahre = 0 Then
-            akt_jahre += 1
-        End If
-
-        akt_anfk = endkapital / ((1 + zinssatz / 100) ^ akt_jahre)
+        'Startwert mit Zinseszins je Gutschrift und einfachem Zins im angebrochenen Zeitraum
+        akt_anfk = endkapital / ((1 + zinssatz / 1200 * akt_takt) ^ (mon \ akt_takt) * (1 + zinssatz / 1200 * (mon Mod akt_takt)))
 
         If akt_anfk < 10000 Then
             akt_anf = akt_anfk + akt_anfk / 10
@@ -789,7 +786,7 @@ Module funktionen
 
             akt_kap += akt_jzin 'Rest-Zins aufschlagn
 
-            If akt_kap - akt_anf = rente Then 'Wunsch-Rente erreicht
+            If Abs(akt_kap - akt_anf - rente) < 0.005 Then 'Wunsch-Rente auf den Cent erreicht
                 Return akt_anf
             Else
                 If akt_kap - akt_anf > rente Then 'Rente zu hoch zugrunde liegendem Kapital

@@ -25,6 +25,8 @@ Public Class RechnerTests
         f = Oeffnen(Of einmalanlagen_endkapital)(2)
         Assert.Empty(Rechnen(f, "TextBox4", "10000", "TextBox2", "6,125", "TextBox3", "5"))
         Assert.Equal("7.367,77", f.TextBox1.Text)
+        Assert.Empty(Rechnen(f, "TextBox4", "1000000", "TextBox2", "5", "TextBox3", "10"))
+        Assert.Equal("607.161,04", f.TextBox1.Text)
 
         f = Oeffnen(Of einmalanlagen_endkapital)(3)
         Assert.Empty(Rechnen(f, "TextBox1", "1000", "TextBox4", "2000", "TextBox3", "9", "TextBox5", "3"))
