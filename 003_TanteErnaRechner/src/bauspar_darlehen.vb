@@ -97,6 +97,7 @@ Public Class bauspar_darlehen
             ' The loan share is rounded to a whole percent here, so the calculation never sees
             ' decimals.
             TextBox1.Text = Format(CDbl(TextBox1.Text), "#,##0")
+            TextBox1.BackColor = Color.AliceBlue
 
         End If
 

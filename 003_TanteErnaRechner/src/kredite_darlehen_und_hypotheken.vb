@@ -328,19 +328,20 @@ Public Class kredite_darlehen_und_hypotheken
                         TextBox7.Text = Format(annuitaet, "#,##0.00")
 
                         restschuld = restschuld_kredit(kreditbetrag, zinssatz, annuitaet, laufzeit)
-                        ' A negative remaining debt is refused with a message; TextBox4 then keeps
-                        ' its previous text.
+                        ' A negative remaining debt is refused with a message; TextBox4 is then
+                        ' cleared and the term stays marked.
                         If restschuld >= 0 Then
                             TextBox4.Text = Format(restschuld, "#,##0.00")
                         Else
                             MsgBox("Die Berechnug ist so nicht möglich, weil die Restschuld kleiner Null wäre. Bitte setzen Sie die Laufzeit herunter")
+                            TextBox4.Text = ""
                             TextBox3.Focus()
                             TextBox3.BackColor = Color.Silver
                         End If
 
                         TextBox1.BackColor = Color.AliceBlue
                         TextBox2.BackColor = Color.AliceBlue
-                        TextBox3.BackColor = Color.AliceBlue
+                        If restschuld >= 0 Then TextBox3.BackColor = Color.AliceBlue
                         TextBox5.BackColor = Color.AliceBlue
                         TextBox6.BackColor = Color.AliceBlue
                     End If

@@ -157,13 +157,18 @@ Public Class skonto_jahreszins
         Zahlungsziel_o = TextBox3.Text
         Zahlungsziel_m = TextBox5.Text
         ' The swap makes the term without discount the larger one, so the day difference is never
-        ' negative. Equal terms give a zero divisor, and Double division then shows Infinity, or
-        ' NaN when the discount is 0.
+        ' negative. Equal terms would give a zero divisor and are refused.
         If Zahlungsziel_o < Zahlungsziel_m Then
             TextBox3.Text = Format(Zahlungsziel_m, "0")
             TextBox5.Text = Format(Zahlungsziel_o, "0")
             Zahlungsziel_o = TextBox3.Text
             Zahlungsziel_m = TextBox5.Text
+        End If
+        If Zahlungsziel_o = Zahlungsziel_m Then
+            MsgBox("Bitte unterschiedliche Zahlungsziele eingeben !", MsgBoxStyle.Critical)
+            TextBox5.BackColor = Color.Silver
+            TextBox5.Focus()
+            Exit Sub
         End If
         Interesse = 0
         Interesse = Zahlungsziel_o - Zahlungsziel_m

@@ -27,8 +27,8 @@ Public Class wertpapierrendite_berechnen
             TextBox1.Focus()
             Exit Sub
         End If
-        ' Prices are entered as a quote, not as a euro amount, so only 0 to 200 is accepted.
-        If CDbl(TextBox1.Text) < 0 Or CDbl(TextBox1.Text) > 200 Then
+        ' Prices are entered as a quote, not as a euro amount, so only above 0 up to 200 is accepted.
+        If CDbl(TextBox1.Text) <= 0 Or CDbl(TextBox1.Text) > 200 Then
             MsgBox("Bitte sinnvolle Werte eingeben !", MsgBoxStyle.Critical)
             TextBox1.BackColor = Color.Silver
             TextBox1.Focus()
@@ -92,8 +92,9 @@ Public Class wertpapierrendite_berechnen
 
 
     ''' <summary>
-    ''' Years and months are checked together, and an error is raised only when both are empty. An
-    ''' empty partner is set to "0", so the term may be entered in years only or in months only.
+    ''' Years and months are checked together, and an error is raised when both are empty or the term
+    ''' is zero. An empty partner is set to "0", so the term may be entered in years only or in months
+    ''' only.
     ''' </summary>
     Private Sub TextBox5_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox5.Leave, TextBox3.Leave
         If Trim(TextBox3.Text) = "" And Trim(TextBox5.Text) = "" Then
@@ -127,7 +128,7 @@ Public Class wertpapierrendite_berechnen
             TextBox3.Focus()
             Exit Sub
         End If
-        If CInt(TextBox5.Text) < 0 Then
+        If CInt(TextBox5.Text) < 0 Or CInt(TextBox3.Text) + CInt(TextBox5.Text) = 0 Then
             MsgBox("Bitte sinnvolle Werte eingeben !", MsgBoxStyle.Critical)
             TextBox5.BackColor = Color.Silver
             TextBox5.Focus()
