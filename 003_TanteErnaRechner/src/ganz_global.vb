@@ -90,13 +90,6 @@ Module ganz_global
 
         dateiname_crypt = dateiname + ".wcf"
 
-        Try
-            Kill(dateiname_crypt)
-        Catch ex As Exception
-
-        End Try
-
-
         Dim daten() As Byte
         Try
 
@@ -107,6 +100,13 @@ Module ganz_global
             historie("Fehlermeldung : " + ex.Message)
             Exit Sub
         End Try
+
+        Try
+            Kill(dateiname_crypt)
+        Catch ex As Exception
+
+        End Try
+
 
         Dim cryptoTransform As System.Security.Cryptography.ICryptoTransform
         Dim ms As System.IO.MemoryStream
@@ -219,6 +219,7 @@ Module ganz_global
         Try
             System.IO.File.Move("neu.zenbenor", Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\install.msi")
         Catch ex As Exception
+            ok = False
             MsgBox("das hat jetzt mal nicht geklappt" + vbCr + ex.Message)
         End Try
 

@@ -1,13 +1,20 @@
 Public Class HauptmenueTests
+    Implements IDisposable
+
     Private ReadOnly daten As String
+    Private ReadOnly umland As New was.util.CUmland("StaFi")
 
     ''' <summary>Leert StaFis Umland und lässt es auf einen frischen Datenordner zeigen.</summary>
     Public Sub New()
-        Dim umland As New was.util.CUmland("StaFi")
         If IO.Directory.Exists(umland.Pfad & "StaFi") Then IO.Directory.Delete(umland.Pfad & "StaFi", True)
         daten = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName()) & "\"
         IO.Directory.CreateDirectory(daten)
         umland.schreib_wert("DatenPfad", daten)
+    End Sub
+
+    ''' <summary>Leert StaFis Umland wieder, damit kein Start nach den Tests den Datenordner des Tests nimmt.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        IO.Directory.Delete(umland.Pfad & "StaFi", True)
     End Sub
 
     <Fact>
@@ -47,6 +54,15 @@ Public Class HauptmenueTests
                                          f.Close()
                                      End Sub)
         Assert.IsType(Of nachladen)(geoeffnet)
+        menue.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Unlesbare_Einstellungen_bleiben_beim_Start_erhalten()
+        IO.File.WriteAllText(daten & "einstellungen.zenbenor.wcf", "kaputt")
+        Dim menue As New hauptmenue
+        Bedienen(Sub() menue.Show(), Sub(f) f.Close())
+        Assert.Equal("kaputt", IO.File.ReadAllText(daten & "einstellungen.zenbenor.wcf"))
         menue.Close()
     End Sub
 End Class
