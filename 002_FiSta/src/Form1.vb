@@ -148,6 +148,7 @@ Public Class Form1
                     myProcess = System.Diagnostics.Process.Start(startInfo)
                 Catch ex As System.Exception
                     MessageBox.Show(ex.Message)
+                    Throw
                 End Try
             End If
         Catch fehler As Exception
@@ -386,7 +387,13 @@ Public Class Form1
 
         ' finanzplanpfad altes Makro
         ' finanzplan_verzeichnis aktuelles Datenverzeichnis
-        meine_exceldatei.Run("Get_old_Datas", finanzplanpfad, finanzplan_verzeichnis)
+        Try
+            meine_exceldatei.Run("Get_old_Datas", finanzplanpfad, finanzplan_verzeichnis)
+        Catch fehler As Exception
+            historie("Fehler : " & fehler.Message)
+            MsgBox("Der Finanzplan konnte nicht aktualisiert werden !", MsgBoxStyle.Critical)
+            Exit Sub
+        End Try
 
         ds_einstellungen.Tables(0).Rows(0).Item(0) = finanzplan_verzeichnis & "finanzplan-aktuell.xls"
         daten_schreiben(ds_einstellungen, daten_pfad & "einstellungen.zenbenor", 1)
@@ -475,6 +482,15 @@ Public Class Form1
         ds_mitteilungen = New DataSet
         ds_Lmitteilungen = New DataSet
 
+        ' die gespeicherten Mitteilungen, auch ohne Verbindung
+        Try
+            datei_entschluesseln(daten_pfad & "Lmitteilungen.zenbenor")
+            ds_mitteilungen.ReadXml(daten_pfad & "Lmitteilungen.zenbenor")
+            datei_verschluesseln(daten_pfad & "Lmitteilungen.zenbenor")
+        Catch f2 As Exception
+            ds_erstell_mitteilungen()
+        End Try
+
         Try
             myClient = New WebClient()
             myClient.DownloadFile("http://www.startcenter-download.example/download/stafi/meldungen/mitteilungen.zenbenor", daten_pfad & "imitteilungen.zenbenor")
@@ -496,14 +512,6 @@ Public Class Form1
             End Try
 
             If bin_da = True Then
-                Try
-                    datei_entschluesseln(daten_pfad & "Lmitteilungen.zenbenor")
-                    ds_mitteilungen.ReadXml(daten_pfad & "Lmitteilungen.zenbenor")
-                    datei_verschluesseln(daten_pfad & "Lmitteilungen.zenbenor")
-                Catch f2 As Exception
-                    ds_erstell_mitteilungen()
-                End Try
-
                 For d = 0 To ds_imitteilungen.Tables(0).Rows.Count - 1
                     bin_da = False
                     For x = 0 To ds_mitteilungen.Tables(0).Rows.Count - 1
@@ -703,6 +711,8 @@ Public Class Form1
                         ds_einstellungen.Tables("daten").Rows(0).Item(4) = Format(Now, "dd.MM.yyyy")
                         daten_schreiben(ds_einstellungen, daten_pfad & "einstellungen.zenbenor", 1)
                     Catch execption As Exception
+                        historie("Fehler : " & execption.Message)
+                        MsgBox("Die Sicherung des Finanzplans ist fehlgeschlagen !" + Chr(13) + execption.Message, MsgBoxStyle.Critical)
                     End Try
                 End If
             End If

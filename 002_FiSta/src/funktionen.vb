@@ -124,16 +124,17 @@ Module funktionen
         ds_daten = New DataSet
 
         ' ReadXml only sees the file after datei_entschluesseln. datei_verschluesseln runs after
-        ' the Try, so it is called whether reading succeeded or not.
+        ' the Try, so it is called when reading succeeded or the file is missing.
         datei_entschluesseln(dateiname)
 
-        ' Any read failure, not only a missing file, replaces ds_daten with the empty settings
-        ' layout and also overwrites the global dt_table and ds_spalte.
+        ' Only a missing file replaces ds_daten with the empty settings layout, which also
+        ' overwrites the global dt_table and ds_spalte. A file that is there but cannot be read
+        ' raises its error, so that no later save overwrites it.
         Try
             ' datei einlesen
             ds_daten.ReadXml(dateiname)
 
-        Catch ex As Exception
+        Catch ex As Exception When Not IO.File.Exists(dateiname) And Not IO.File.Exists(dateiname + ".wcf")
             ' Datei ist nicht vorhanden - Dataset kreieren
             ds_erstell_einstellungen(ds_daten)
         End Try

@@ -29,6 +29,11 @@ Public Class DownloadTests
         Assert.Equal({"Der Datenabgleich wurde wunschgemäß durchgeführt !"}, Bedienen(Sub() f.Button1.PerformClick()))
         Assert.Equal({"g1 Nein", "g2 Nein"}, Gespeicherte_Mitteilungen())
         Assert.Equal({"Steuertipps", "Neue Zinsen"}, f.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(z) z.Cells(1).Value))
+
+        ' Ohne Verbindung zeigt der Start die gespeicherten Mitteilungen.
+        Using ohne_verbindung As New Downloads
+            Assert.Equal({"Steuertipps", "Neue Zinsen"}, Starten().DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(z) z.Cells(1).Value))
+        End Using
     End Sub
 
     <Fact>

@@ -19,6 +19,11 @@ Public Class Form1Tests
         Einstellungen(" ", " ", " ", " ", " ", "erna@example.org", "3.4.07", " ", " ", " ", "Ja")
         Starten()
         Assert.Equal("erna@example.org", ds_einstellungen.Tables(0).Rows(0).Item(5))
+
+        ' Unlesbare Einstellungen werden nicht durch leere ersetzt.
+        IO.File.WriteAllText(ordner & "/einstellungen.zenbenor.wcf", "kaputt")
+        Starten()
+        Assert.Equal("kaputt", IO.File.ReadAllText(ordner & "/einstellungen.zenbenor.wcf"))
     End Sub
 
     <Fact>
