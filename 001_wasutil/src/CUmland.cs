@@ -1,7 +1,6 @@
 using System;
 using System.Data;
 using System.IO;
-using System.Linq;
 using System.Security.Cryptography;
 using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
@@ -74,7 +73,7 @@ namespace was.util
         private DataColumn _ds_spalte;
         private DataRow _dz_zeile;
 
-        public CUmland() : base()
+        public CUmland()
         {
             _Anwendung = "";
             _SubAnwendungVorhanden = false;
@@ -172,7 +171,7 @@ namespace was.util
                 dateiname = dateiname + SubAnwendung + "\\";
             dateiname = dateiname + _umlandDatei;
 
-            for (int x = 0, loopTo = _dsDaten.Tables[0].Rows.Count - 1; x <= loopTo; x++)
+            for (int x = 0; x < _dsDaten.Tables[0].Rows.Count; x++)
             {
                 if (Strings.StrConv(Strings.Trim(Conversions.ToString(_dsDaten.Tables[0].Rows[x][0])), VbStrConv.Lowercase) == Strings.StrConv(spalte, VbStrConv.Lowercase))
                 {
@@ -190,8 +189,6 @@ namespace was.util
 
             _dsDaten.WriteXml(dateiname);
             datei_verschluesseln(dateiname);
-            return;
-
         }
 
         public string les_wert(string spalte)
@@ -207,7 +204,7 @@ namespace was.util
                 }
             }
 
-            for (int x = 0, loopTo = _dsDaten.Tables[0].Rows.Count - 1; x <= loopTo; x++)
+            for (int x = 0; x < _dsDaten.Tables[0].Rows.Count; x++)
             {
                 if (Strings.StrConv(Strings.Trim(Conversions.ToString(_dsDaten.Tables[0].Rows[x][0])), VbStrConv.Lowercase) == Strings.StrConv(spalte, VbStrConv.Lowercase))
                 {
@@ -225,7 +222,7 @@ namespace was.util
             CryptoStream objXKoder;
             ICryptoTransform objICrypto;
             byte[] buffer;
-            SymmetricAlgorithm objRijndael;
+            SymmetricAlgorithm objTripleDes;
             MemoryStream objMemoryStream;
             if (verschluesseln)
             {
@@ -245,11 +242,11 @@ namespace was.util
                     try
                     {
                         // Objekte für die Entschlüsselung instanzieren
-                        objRijndael = new TripleDESCryptoServiceProvider();
-                        objRijndael.Key = Convert.FromBase64String(crypt_key);
-                        objRijndael.IV = Convert.FromBase64String(crypt_iv);
+                        objTripleDes = new TripleDESCryptoServiceProvider();
+                        objTripleDes.Key = Convert.FromBase64String(crypt_key);
+                        objTripleDes.IV = Convert.FromBase64String(crypt_iv);
                         // Und Datenstrom für das Entschlüsseln öffnen
-                        objICrypto = objRijndael.CreateDecryptor(objRijndael.Key, objRijndael.IV);
+                        objICrypto = objTripleDes.CreateDecryptor(objTripleDes.Key, objTripleDes.IV);
                         objMemoryStream = new MemoryStream();
                         objXKoder = new CryptoStream(objMemoryStream, objICrypto, CryptoStreamMode.Write);
                         // Daten schreiben
@@ -281,9 +278,7 @@ namespace was.util
 
         private void datei_verschluesseln(string dateiname)
         {
-            string dateiname_wcf = "";
-
-            dateiname_wcf = dateiname + ".wcf";
+            string dateiname_wcf = dateiname + ".wcf";
             try
             {
                 Microsoft.VisualBasic.FileSystem.Kill(dateiname_wcf);
@@ -295,7 +290,7 @@ namespace was.util
             CryptoStream objXKoder;
             ICryptoTransform objICrypto;
             byte[] buffer;
-            SymmetricAlgorithm objRijndael;
+            SymmetricAlgorithm objTripleDes;
             MemoryStream objMemoryStream;
 
             try
@@ -312,11 +307,11 @@ namespace was.util
             try
             {
                 // Objekte für die Verschlüsselung instanzieren
-                objRijndael = new TripleDESCryptoServiceProvider();
-                objRijndael.Key = Convert.FromBase64String(crypt_key);
-                objRijndael.IV = Convert.FromBase64String(crypt_iv);
+                objTripleDes = new TripleDESCryptoServiceProvider();
+                objTripleDes.Key = Convert.FromBase64String(crypt_key);
+                objTripleDes.IV = Convert.FromBase64String(crypt_iv);
                 // Und Datenstrom für das Verschlüsseln öffnen
-                objICrypto = objRijndael.CreateEncryptor(objRijndael.Key, objRijndael.IV);
+                objICrypto = objTripleDes.CreateEncryptor(objTripleDes.Key, objTripleDes.IV);
                 objMemoryStream = new MemoryStream();
                 objXKoder = new CryptoStream(objMemoryStream, objICrypto, CryptoStreamMode.Write);
                 // Daten schreiben
@@ -348,31 +343,21 @@ namespace was.util
             ds_daten = new DataSet();
             _dt_table = new DataTable("daten");
 
-            {
-                _ds_spalte = new DataColumn();
-                {
-                    var withBlock = _ds_spalte;
-                    withBlock.DataType = Type.GetType("System.String");
-                    withBlock.ColumnName = "Schlüssel";
-                    withBlock.ReadOnly = false;
-                    withBlock.Unique = false;
-                }
+            _ds_spalte = new DataColumn();
+            _ds_spalte.DataType = Type.GetType("System.String");
+            _ds_spalte.ColumnName = "Schlüssel";
+            _ds_spalte.ReadOnly = false;
+            _ds_spalte.Unique = false;
+            _dt_table.Columns.Add(_ds_spalte);
 
-                _dt_table.Columns.Add(_ds_spalte);
+            _ds_spalte = new DataColumn();
+            _ds_spalte.DataType = Type.GetType("System.String");
+            _ds_spalte.ColumnName = "Wert";
+            _ds_spalte.ReadOnly = false;
+            _ds_spalte.Unique = false;
+            _dt_table.Columns.Add(_ds_spalte);
 
-                _ds_spalte = new DataColumn();
-
-                {
-                    var withBlock = _ds_spalte;
-                    withBlock.DataType = Type.GetType("System.String");
-                    withBlock.ColumnName = "Wert";
-                    withBlock.ReadOnly = false;
-                    withBlock.Unique = false;
-                }
-
-                _dt_table.Columns.Add(_ds_spalte);
-                ds_daten.Tables.Add(_dt_table);
-            }
+            ds_daten.Tables.Add(_dt_table);
         }
     }
 }
