@@ -51,8 +51,6 @@ Public Class Form1
 
         Me.Update()
 
-        Text = Text & ""
-
         Umfeld = New CUmland
         With Umfeld
             .Anwendung = "StaFi"
@@ -128,9 +126,8 @@ Public Class Form1
 
     End Sub
 
-    Private Sub ToolStripButton13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonm1.Click
+    Private Sub Buttonm1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonm1.Click
         Dim startInfo As System.Diagnostics.ProcessStartInfo
-        Dim myProcess As System.Diagnostics.Process
         Dim finanzplanpfad As String
 
         historie("Start Finanzplan")
@@ -145,7 +142,7 @@ Public Class Form1
                 Me.WindowState = FormWindowState.Minimized
                 startInfo = New System.Diagnostics.ProcessStartInfo(finanzplanpfad)
                 Try
-                    myProcess = System.Diagnostics.Process.Start(startInfo)
+                    System.Diagnostics.Process.Start(startInfo)
                 Catch ex As System.Exception
                     MessageBox.Show(ex.Message)
                     Throw
@@ -165,7 +162,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub ToolStripButton14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonm2.Click
+    Private Sub Buttonm2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonm2.Click
         Dim eine_xls_datei As Excel.Workbook
         Dim meine_exceldatei As Excel.Application
         Dim geldsparkurspfad As String
@@ -200,7 +197,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub ToolStripButton15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonm3.Click
+    Private Sub Buttonm3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonm3.Click
         historie("Start Premiumkunde")
         sbrowser_aufruf("http://www.startcenter-info.example/premium/index.htm")
     End Sub
@@ -253,42 +250,42 @@ Public Class Form1
         Me.Close()
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl1.Click
+    Private Sub Buttonl1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl1.Click
         historie("Newsletter lesen")
         sbrowser_aufruf("http://www.startcenter-info.example/newsletter/nl_aktuell_internet.htm")
     End Sub
 
-    Private Sub ToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl3.Click
+    Private Sub Buttonl3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl3.Click
         historie("Finanz- und Steuerinfos")
         sbrowser_aufruf("http://www.startcenter-info.example/finanzinfo/start.htm")
     End Sub
 
-    Private Sub ToolStripButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl4.Click
+    Private Sub Buttonl4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl4.Click
         historie("Finanzplan Lexikon")
         sbrowser_aufruf("http://www.startcenter-info.example/finanzwissen/1fw_start.htm")
     End Sub
 
-    Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl5.Click
+    Private Sub Buttonl5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl5.Click
         historie("Gedanken zu Geld")
         sbrowser_aufruf("http://www.startcenter-info.example/gedankenzugeld/Gedanken_zu_Geld_Uebersicht.htm")
     End Sub
 
-    Private Sub ToolStripButton5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl6.Click
+    Private Sub Buttonl6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl6.Click
         historie("Spar Tipps und Ideen")
         sbrowser_aufruf("http://www.startcenter-info.example/sparideenundtipps/sparideen/sparideen.htm")
     End Sub
 
-    Private Sub ToolStripButton7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl7.Click
+    Private Sub Buttonl7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl7.Click
         historie("Gratis Booklets")
         sbrowser_aufruf("http://www.startcenter-info.example/extras/broschuere.htm")
     End Sub
 
-    Private Sub ToolStripButton6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl9.Click
+    Private Sub Buttonl9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl9.Click
         historie("Musterschreiben Center")
         sbrowser_aufruf("http://www.startcenter-info.example/musterschreiben/vorlagen_start.htm")
     End Sub
 
-    Private Sub ToolStripButton8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl10.Click
+    Private Sub Buttonl10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl10.Click
         historie("Tante Erna Rechner")
         ChDir(programm_pfad)
         If ds_einstellungen.Tables(0).Rows(0).Item(10) <> "Ja" Then
@@ -296,40 +293,40 @@ Public Class Form1
             ds_einstellungen.WriteXml(daten_pfad & "einstellungen.zenbenor")
             datei_verschluesseln(daten_pfad & "einstellungen.zenbenor")
         End If
-        Shell("TanteErnaRechner.exe", 2)
+        Shell("TanteErnaRechner.exe", AppWinStyle.MinimizedFocus)
     End Sub
 
-    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl11.Click
+    Private Sub Buttonl11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonl11.Click
         historie("LinkSammlung für Finanzen")
         sbrowser_aufruf("http://www.startcenter-info.example/start/index.htm")
     End Sub
 
-    Private Sub ToolStripButton16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr1.Click
+    Private Sub Buttonr1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr1.Click
         historie("Start Finanzplan HomePage")
         sbrowser_aufruf("http://www.startcenter-info.example/index.htm")
     End Sub
 
-    Private Sub ToolStripButton25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr3.Click
+    Private Sub Buttonr3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr3.Click
         historie("Finanzplan WorkShops")
         sbrowser_aufruf("http://www.seminarportal.example/workshops.php")
     End Sub
 
-    Private Sub ToolStripButton26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr4.Click
+    Private Sub Buttonr4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr4.Click
         historie("Zusatzmodule")
         sbrowser_aufruf("http://www.startcenter-info.example/produkte/die_zusatzmodule.htm")
     End Sub
 
-    Private Sub ToolStripButton19_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr5.Click
+    Private Sub Buttonr5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr5.Click
         historie("Chefs und Selbständige")
         sbrowser_aufruf("http://www.startcenter-info.example/chef/haupt.htm")
     End Sub
 
-    Private Sub ToolStripButton20_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr6.Click
+    Private Sub Buttonr6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr6.Click
         historie("Berater in Finanzfragen")
         sbrowser_aufruf("http://www.startcenter-info.example/berater/haupt.htm")
     End Sub
 
-    Private Sub ToolStripButton10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr8.Click
+    Private Sub Buttonr8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr8.Click
         Dim eine_xls_datei As Excel.Workbook
         Dim meine_exceldatei As Excel.Application
         Dim finanzplanpfad As String
@@ -400,7 +397,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub ToolStripButton11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr11.Click
+    Private Sub Buttonr11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr11.Click
         Dim vom_web As webform
         Dim mail_string As String
 
@@ -438,12 +435,12 @@ Public Class Form1
 
     End Sub
 
-    Private Sub ToolStripButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr9.Click
+    Private Sub Buttonr9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr9.Click
         historie("Finanzplan Fernwartung")
         sbrowser_aufruf("http://www.startcenter-info.example/extras/ferwartung.htm")
     End Sub
 
-    Private Sub ToolStripButton17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr10.Click
+    Private Sub Buttonr10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonr10.Click
         historie("FAQ")
         sbrowser_aufruf("http://www.startcenter-info.example/FAQ.htm")
     End Sub
@@ -457,12 +454,11 @@ Public Class Form1
     Private Sub sbrowser_aufruf(ByVal ziel As String)
 
         Dim browserInfo As System.Diagnostics.ProcessStartInfo
-        Dim myBrowser As System.Diagnostics.Process
 
         browserInfo = New System.Diagnostics.ProcessStartInfo(ziel)
 
         Try
-            myBrowser = System.Diagnostics.Process.Start(browserInfo)
+            System.Diagnostics.Process.Start(browserInfo)
         Catch ex As System.Exception
             historie("Fehler : " & ex.Message)
             MessageBox.Show(ex.Message)
@@ -633,7 +629,6 @@ Public Class Form1
     Private Sub PictureBox6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
         Dim laenge As Integer
         Dim zu_starten As System.Diagnostics.ProcessStartInfo
-        Dim myApp As System.Diagnostics.Process
 
         Dim video_anwendung_pfad As String
         video_anwendung_pfad = programm_pfad
@@ -650,7 +645,7 @@ Public Class Form1
         zu_starten = New System.Diagnostics.ProcessStartInfo(video_anwendung_pfad & "startcenter.exe")
 
         Try
-            myApp = System.Diagnostics.Process.Start(zu_starten)
+            System.Diagnostics.Process.Start(zu_starten)
         Catch ex As System.Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -710,9 +705,9 @@ Public Class Form1
                         File.Copy(ds_einstellungen.Tables("daten").Rows(0).Item(0), sicherung_pfad & Format(Now(), "ddMMyyyy") & "_" & neuer_dateiname)
                         ds_einstellungen.Tables("daten").Rows(0).Item(4) = Format(Now, "dd.MM.yyyy")
                         daten_schreiben(ds_einstellungen, daten_pfad & "einstellungen.zenbenor", 1)
-                    Catch execption As Exception
-                        historie("Fehler : " & execption.Message)
-                        MsgBox("Die Sicherung des Finanzplans ist fehlgeschlagen !" + Chr(13) + execption.Message, MsgBoxStyle.Critical)
+                    Catch fehler As Exception
+                        historie("Fehler : " & fehler.Message)
+                        MsgBox("Die Sicherung des Finanzplans ist fehlgeschlagen !" + Chr(13) + fehler.Message, MsgBoxStyle.Critical)
                     End Try
                 End If
             End If

@@ -372,7 +372,6 @@ fehler:
         'Parameter: Eingabe
         'result:    Hashwert
 
-        Dim PwdHash As String ' das Endergebnis
         Dim ByteSrc() As Byte = Encoding.ASCII.GetBytes(eingabe)
         Dim ByteHash() As Byte = New MD5CryptoServiceProvider() _
             .ComputeHash(ByteSrc)
@@ -381,8 +380,7 @@ fehler:
         For i = 0 To ByteHash.Length - 1
             sb.Append(ByteHash(i).ToString("X2"))
         Next
-        PwdHash = sb.ToString
-        hash_errechnen = PwdHash
+        hash_errechnen = sb.ToString
     End Function
 
     ''' <summary>
