@@ -198,48 +198,48 @@ Public Class bundesschatzbrief_b_rendite
     End Sub
 
     ''' <summary>
-    ''' Sub, um alle TextBox2 Controls abzufangen
+    ''' Sub, um alle Nominalzins-Felder abzufangen
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub TextBox2_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Jahr_7_Nominalzins.Leave, _
+    Private Sub Nominalzins_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Jahr_7_Nominalzins.Leave, _
                                Jahr_6_Nominalzins.Leave, Jahr_5_Nominalzins.Leave, Jahr_4_Nominalzins.Leave, Jahr_3_Nominalzins.Leave, _
                                Jahr_2_Nominalzins.Leave, Jahr_1_Nominalzins.Leave
 
         Dim tmp_string_name As String = ""
-        Dim tmp_textbox2 As System.Windows.Forms.TextBox
-        tmp_textbox2 = CType(sender, System.Windows.Forms.TextBox)
+        Dim tmp_textbox As System.Windows.Forms.TextBox
+        tmp_textbox = CType(sender, System.Windows.Forms.TextBox)
 
         ' The message label is cut from the control name and needs the pattern Jahr_N_Nominalzins
         ' with a single digit N. For "Jahr_3_Nominalzins", character 6 gives "3", characters 1 to
         ' 4 give "Jahr" and the rest from character 8 gives "Nominalzins", so the text is "3. Jahr
         ' Nominalzins". Renaming a box changes this text.
-        tmp_string_name = Mid(tmp_textbox2.Name, 6, 1) & ". "
-        tmp_string_name = tmp_string_name & Mid(tmp_textbox2.Name, 1, 4) & " "
-        tmp_string_name = tmp_string_name & Mid(tmp_textbox2.Name, 8)
+        tmp_string_name = Mid(tmp_textbox.Name, 6, 1) & ". "
+        tmp_string_name = tmp_string_name & Mid(tmp_textbox.Name, 1, 4) & " "
+        tmp_string_name = tmp_string_name & Mid(tmp_textbox.Name, 8)
 
         'Eingaben auf Plausibilität prüfen
-        If Trim(tmp_textbox2.Text) = "" Then
+        If Trim(tmp_textbox.Text) = "" Then
             MsgBox("Bitte geben Sie einen Wert für " & tmp_string_name & " ein !", MsgBoxStyle.Critical)
-            tmp_textbox2.BackColor = Color.Silver
-            tmp_textbox2.Focus()
+            tmp_textbox.BackColor = Color.Silver
+            tmp_textbox.Focus()
             Exit Sub
-        ElseIf funktionen.pruef_auf_num(tmp_textbox2.Text, 2) = False Then
+        ElseIf funktionen.pruef_auf_num(tmp_textbox.Text, 2) = False Then
             MsgBox("Bitte geben Sie nummerische Werte ein !", MsgBoxStyle.Critical)
-            tmp_textbox2.BackColor = Color.Silver
-            tmp_textbox2.Focus()
+            tmp_textbox.BackColor = Color.Silver
+            tmp_textbox.Focus()
             Exit Sub
-        ElseIf CDbl(tmp_textbox2.Text) < 0 Then
+        ElseIf CDbl(tmp_textbox.Text) < 0 Then
             MsgBox("Bitte geben Sie sinnvolle Werte ein !", MsgBoxStyle.Critical)
-            tmp_textbox2.BackColor = Color.Silver
-            tmp_textbox2.Focus()
+            tmp_textbox.BackColor = Color.Silver
+            tmp_textbox.Focus()
             Exit Sub
         Else
             'Daten umwandeln
-            tmp_textbox2.Text = Format(CDbl(tmp_textbox2.Text), "0.000")
+            tmp_textbox.Text = Format(CDbl(tmp_textbox.Text), "0.000")
             'Hintergrund nach Berechnung NOrmal (Weiß)
-            tmp_textbox2.BackColor = Color.AliceBlue
+            tmp_textbox.BackColor = Color.AliceBlue
         End If
     End Sub
 

@@ -6,7 +6,7 @@ Public Class einmalanlage_und_sparplan
     ' investitionsrechner(Anlage - Typ2) --- setzt inv = 0 (Einmalanlage berechnen)
     '                                    --- setzt inv = 1 (Sparplan berechnen)
     '                                    --- setzt inv = 2 (Kombination berechnen)
-    Private Sub Form1_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub einmalanlage_und_sparplan_SizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         Dim hälfte_breite, hälfte_hoehe, adj_hoehe As Integer
 
         ' The panel is centred in the window, e.g. width 1010 gives x = 505 - 400 = 105; the
@@ -35,21 +35,21 @@ Public Class einmalanlage_und_sparplan
         Dim plausi_ok As Boolean = False
 
         If Trim(TextBox7.Text) = "" Then
-            MsgBox("Bitte geben Sie die monatliche Sparrate ein !", 16)
+            MsgBox("Bitte geben Sie die monatliche Sparrate ein !", MsgBoxStyle.Critical)
             TextBox7.BackColor = Color.Silver
             TextBox7.Focus()
         Else
             If funktionen.pruef_auf_num(TextBox7.Text, 2) = False Then ' Nur numerische Werte mit Kommata erlauben !
-                MsgBox("Bitte nummerische Werte eingeben !", 16)
+                MsgBox("Bitte nummerische Werte eingeben !", MsgBoxStyle.Critical)
                 TextBox7.BackColor = Color.Silver
                 TextBox7.Focus()
             Else
                 ' The text is converted to a number for this comparison; it is only reached after
                 ' pruef_auf_num accepted it.
-                If textbox7.text < 0 Then
-                    msgbox("Bitte geben Sie sinnvolle Werte ein !", 16)
-                    textbox7.backcolor = color.silver
-                    textbox7.focus()
+                If TextBox7.Text < 0 Then
+                    MsgBox("Bitte geben Sie sinnvolle Werte ein !", MsgBoxStyle.Critical)
+                    TextBox7.BackColor = Color.Silver
+                    TextBox7.Focus()
                 Else
                     ' Rewrites the entry in the current culture, e.g. 1234,5 becomes 1.234,50
                     ' under German settings; CDbl later reads it back with the same culture.
@@ -65,17 +65,17 @@ Public Class einmalanlage_und_sparplan
         Dim plausi_ok As Boolean = False
 
         If Trim(TextBox6.Text) = "" Then
-            MsgBox("Bitte geben Sie den Zinssatz des Sparvertrages ein !", 16)
+            MsgBox("Bitte geben Sie den Zinssatz des Sparvertrages ein !", MsgBoxStyle.Critical)
             TextBox6.BackColor = Color.Silver
             TextBox6.Focus()
         Else
             If funktionen.pruef_auf_num(TextBox6.Text, 2) = False Then ' Nur numerische Werte mit Kommata erlauben !
-                MsgBox("Bitte nummerische Werte eingeben !", 16)
+                MsgBox("Bitte nummerische Werte eingeben !", MsgBoxStyle.Critical)
                 TextBox6.BackColor = Color.Silver
                 TextBox6.Focus()
             Else
                 If TextBox6.Text < 0 Then
-                    MsgBox("Bitte geben Sie sinnvolle Werte ein !", 16)
+                    MsgBox("Bitte geben Sie sinnvolle Werte ein !", MsgBoxStyle.Critical)
                     TextBox6.BackColor = Color.Silver
                     TextBox6.Focus()
                 Else
@@ -92,19 +92,19 @@ Public Class einmalanlage_und_sparplan
         Dim plausi_ok As Boolean = False
 
         If Trim(TextBox1.Text) = "" Then
-            MsgBox("Bitte geben Sie das Anfangskapital der Einmalanlage ein !", 16)
+            MsgBox("Bitte geben Sie das Anfangskapital der Einmalanlage ein !", MsgBoxStyle.Critical)
             TextBox1.BackColor = Color.Silver
             TextBox1.Focus()
         Else
             If funktionen.pruef_auf_num(TextBox1.Text, 2) = False Then ' Nur numerische Werte mit Kommata erlauben !
-                MsgBox("Bitte nummerische Werte eingeben !", 16)
+                MsgBox("Bitte nummerische Werte eingeben !", MsgBoxStyle.Critical)
                 TextBox1.BackColor = Color.Silver
                 TextBox1.Focus()
             Else
-                If textbox1.text < 0 Then
-                    msgbox("Bitte geben Sie sinnvolle Werte ein !", 16)
-                    textbox1.backcolor = color.silver
-                    textbox1.focus()
+                If TextBox1.Text < 0 Then
+                    MsgBox("Bitte geben Sie sinnvolle Werte ein !", MsgBoxStyle.Critical)
+                    TextBox1.BackColor = Color.Silver
+                    TextBox1.Focus()
                 Else
                     TextBox1.Text = Format(CDbl(TextBox1.Text), "#,##0.00")
                     TextBox1.BackColor = Color.AliceBlue
@@ -118,17 +118,17 @@ Public Class einmalanlage_und_sparplan
         Dim plausi_ok As Boolean = False
 
         If Trim(TextBox2.Text) = "" Then
-            MsgBox("Bitte geben Sie den Zinssatz für die Einmalanlage ein !", 16)
+            MsgBox("Bitte geben Sie den Zinssatz für die Einmalanlage ein !", MsgBoxStyle.Critical)
             TextBox2.BackColor = Color.Silver
             TextBox2.Focus()
         Else
             If funktionen.pruef_auf_num(TextBox2.Text, 2) = False Then ' Nur numerische Werte mit Kommata erlauben !
-                MsgBox("Bitte nummerische Werte eingeben !", 16)
+                MsgBox("Bitte nummerische Werte eingeben !", MsgBoxStyle.Critical)
                 TextBox2.BackColor = Color.Silver
                 TextBox2.Focus()
             Else
                 If TextBox2.Text < 0 Then
-                    MsgBox("Bitte geben Sie sinnvolle Werte ein !", 16)
+                    MsgBox("Bitte geben Sie sinnvolle Werte ein !", MsgBoxStyle.Critical)
                     TextBox2.BackColor = Color.Silver
                     TextBox2.Focus()
                 Else
@@ -151,7 +151,7 @@ Public Class einmalanlage_und_sparplan
         Dim plausi_ok As Boolean = False
 
         If Trim(TextBox3.Text) = "" And Trim(TextBox5.Text) = "" Then ' Eingebe prüfen
-            MsgBox("Bitte geben Sie die Laufzeit ein !", 16)
+            MsgBox("Bitte geben Sie die Laufzeit ein !", MsgBoxStyle.Critical)
             TextBox3.BackColor = Color.Silver
             TextBox5.BackColor = Color.Silver
             TextBox3.Focus()
@@ -164,24 +164,24 @@ Public Class einmalanlage_und_sparplan
                 TextBox5.Text = "0"
             End If
             If funktionen.pruef_auf_num(TextBox3.Text, 1) = False Then
-                MsgBox("Bitte nummerische Werte eingeben !", 16)
+                MsgBox("Bitte nummerische Werte eingeben !", MsgBoxStyle.Critical)
                 TextBox3.BackColor = Color.Silver
                 TextBox3.Focus()
             Else
                 If funktionen.pruef_auf_num(TextBox5.Text, 1) = False Then
-                    MsgBox("Bitte nummerische Werte eingeben !", 16)
+                    MsgBox("Bitte nummerische Werte eingeben !", MsgBoxStyle.Critical)
                     TextBox5.BackColor = Color.Silver
                     TextBox5.Focus()
                 Else
-                    If textbox3.text < 0 Then
-                        msgbox("Bitte geben Sie sinnvolle Werte ein !", 16)
-                        textbox3.backcolor = color.silver
-                        textbox3.focus()
+                    If TextBox3.Text < 0 Then
+                        MsgBox("Bitte geben Sie sinnvolle Werte ein !", MsgBoxStyle.Critical)
+                        TextBox3.BackColor = Color.Silver
+                        TextBox3.Focus()
                     Else
-                        If textbox5.text < 0 Then
-                            msgbox("Bitte geben Sie sinnvolle Werte ein !", 16)
-                            textbox5.backcolor = color.silver
-                            textbox5.focus()
+                        If TextBox5.Text < 0 Then
+                            MsgBox("Bitte geben Sie sinnvolle Werte ein !", MsgBoxStyle.Critical)
+                            TextBox5.BackColor = Color.Silver
+                            TextBox5.Focus()
                         Else
                             TextBox3.BackColor = Color.AliceBlue
                             TextBox5.BackColor = Color.AliceBlue

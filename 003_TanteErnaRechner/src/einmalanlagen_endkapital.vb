@@ -10,7 +10,7 @@ Public Class einmalanlagen_endkapital
     ''' radio handler and read by Button1.
     ''' </summary>
     Public gesucht_wird As Integer
-    Private Sub einmalanlagen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub einmalanlagen_endkapital_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' parameter uses a different numbering than gesucht_wird: 1 final capital, 2 starting
         ' capital, 3 rate, 4 term. Checking a button that was not checked runs the shared
         ' CheckedChanged handler, which sets gesucht_wird and clears and locks the result box.
@@ -41,7 +41,7 @@ Public Class einmalanlagen_endkapital
 
     End Sub
 
-    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.SizeChanged
+    Private Sub einmalanlagen_endkapital_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.SizeChanged
         Dim halbe_breite As Integer = CInt(Me.Width / 2)
         ' Centres the panel in the form, with 34 taken off the height before halving. For a form
         ' 956 wide, the 800-wide panel lands at x = 478 - 400 = 78.
@@ -93,11 +93,11 @@ Public Class einmalanlagen_endkapital
         End If
 
         If Trim(TextBox3.Text) = "" Then
-            TextBox3.Text = CStr(0)
+            TextBox3.Text = "0"
         End If
 
         If Trim(TextBox5.Text) = "" Then
-            TextBox5.Text = CStr(0)
+            TextBox5.Text = "0"
         End If
 
         ' Mode 1 is used for the whole-number boxes, mode 2 for amounts and the rate.
@@ -199,11 +199,11 @@ Public Class einmalanlagen_endkapital
         End If
 
         If Trim(TextBox3.Text) = "" Then
-            TextBox3.Text = CStr(0)
+            TextBox3.Text = "0"
         End If
 
         If Trim(TextBox5.Text) = "" Then
-            TextBox5.Text = CStr(0)
+            TextBox5.Text = "0"
         End If
 
         If pruef_auf_num(TextBox3.Text, 1) = False Then
@@ -303,11 +303,11 @@ Public Class einmalanlagen_endkapital
         End If
 
         If Trim(TextBox3.Text) = "" Then
-            TextBox3.Text = CStr(0)
+            TextBox3.Text = "0"
         End If
 
         If Trim(TextBox5.Text) = "" Then
-            TextBox5.Text = CStr(0)
+            TextBox5.Text = "0"
         End If
 
         If pruef_auf_num(TextBox3.Text, 1) = False Then

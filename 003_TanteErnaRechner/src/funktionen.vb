@@ -175,7 +175,6 @@ Module funktionen
 
     Public Sub video_anzeigen(ByVal video_datei As String)
         Dim info As System.Diagnostics.ProcessStartInfo
-        Dim process As System.Diagnostics.Process
         Dim akt_web As System.Net.WebClient
         Dim ret_val As Boolean
 
@@ -203,7 +202,7 @@ Module funktionen
             info = New System.Diagnostics.ProcessStartInfo(Umfeld.Pfad & video_datei)
 
             Try
-                process = System.Diagnostics.Process.Start(info)
+                System.Diagnostics.Process.Start(info)
             Catch ex As Exception
                 historie("Fehler beim Ausführen der Videodatei : " & ex.Message)
             End Try
@@ -228,7 +227,7 @@ Module funktionen
 
             akt_zins += akt_kapital * zinssatz / 100 / 12
 
-            Select Case CInt(zinsart)
+            Select Case zinsart
 
                 Case 1
                     akt_kapital += akt_zins
@@ -296,7 +295,7 @@ Module funktionen
 
                 akt_zins += akt_anfk * zinssatz / 100 / 12
 
-                Select Case CInt(zinsart)
+                Select Case zinsart
 
                     Case 1
                         akt_anfk += akt_zins
@@ -359,7 +358,7 @@ Module funktionen
 
                 akt_zin += akt_kap * akt_zins_mitte / 100 / 12
 
-                Select Case CInt(zinsart)
+                Select Case zinsart
 
                     Case 1
                         akt_kap += akt_zin
@@ -424,7 +423,7 @@ Module funktionen
 
             akt_zins += akt_kap * zinssatz / 100 / 12
 
-            Select Case CInt(zinsart)
+            Select Case zinsart
 
                 Case 1
                     akt_kap += akt_zins
@@ -481,7 +480,7 @@ Module funktionen
 
             akt_zins += ((akt_ges / 100) * zins / 12)
 
-            Select Case CInt(zinsart)
+            Select Case zinsart
 
                 Case 1 'monatlich
 
@@ -536,7 +535,7 @@ Module funktionen
             If akt_ges < endkapital Then
                 Return akt_rate + 0.01
             Else
-                akt_rate += -0.01
+                akt_rate -= 0.01
             End If
 
         Loop
@@ -561,7 +560,7 @@ Module funktionen
             If akt_kap < endkapital Then
                 Return akt_mon + 1
             Else
-                akt_mon += -1
+                akt_mon -= 1
             End If
 
         Loop
@@ -831,7 +830,7 @@ Module funktionen
                     Exit For
                 End If
 
-                Select Case CInt(zinsart)
+                Select Case zinsart
 
                     Case 1
 
@@ -932,7 +931,7 @@ Module funktionen
                     Exit For
                 End If
 
-                Select Case CInt(zinsart)
+                Select Case zinsart
 
                     Case 1
                         akt_anz_k += akt_zin
@@ -1016,7 +1015,7 @@ Module funktionen
 
             akt_man += ((akt_kap / 100) * management / 12)
 
-            Select Case CInt(zinsart)
+            Select Case zinsart
 
                 Case 1 'monatlich
                     akt_kap += akt_zins
@@ -1077,7 +1076,7 @@ Module funktionen
 
             akt_man += ((akt_kap / 100) * management / 12)
 
-            Select Case CInt(zinsart)
+            Select Case zinsart
 
                 Case 1 'monatlich
                     akt_kap += akt_zins
@@ -1138,7 +1137,7 @@ Module funktionen
 
                 akt_zins += ((akt_kap / 100) * akt_rd / 12)
 
-                Select Case CInt(zinsart)
+                Select Case zinsart
 
                     Case 1
 

@@ -30,7 +30,7 @@ Module ganz_global
 
     Public Sub datei_entschluesseln(ByVal dateiname As String)
 
-        If 1 = 1 Then
+        If verschluesseln Then
             Dim dateiname_crypt As String = dateiname + ".wcf"
             If System.IO.File.Exists(dateiname_crypt) = False Then Exit Sub
             Dim daten() As Byte
@@ -45,15 +45,15 @@ Module ganz_global
             Dim cryptoTransform As System.Security.Cryptography.ICryptoTransform
             Dim ms As System.IO.MemoryStream
             Dim cs As System.Security.Cryptography.CryptoStream
-            Dim n640 As System.Security.Cryptography.SymmetricAlgorithm
+            Dim tripleDes As System.Security.Cryptography.SymmetricAlgorithm
 
             Try
-                n640 = New System.Security.Cryptography.TripleDESCryptoServiceProvider
-                n640.Key = System.Convert.FromBase64String(crypt_key)
+                tripleDes = New System.Security.Cryptography.TripleDESCryptoServiceProvider
+                tripleDes.Key = System.Convert.FromBase64String(crypt_key)
                 '64 bit initialisations key
-                n640.IV = System.Convert.FromBase64String(crypt_iv)
+                tripleDes.IV = System.Convert.FromBase64String(crypt_iv)
 
-                cryptoTransform = n640.CreateDecryptor(n640.Key, n640.IV)
+                cryptoTransform = tripleDes.CreateDecryptor(tripleDes.Key, tripleDes.IV)
 
                 ms = New System.IO.MemoryStream
                 'Code Startet
@@ -86,9 +86,7 @@ Module ganz_global
 
 
     Public Sub datei_verschluesseln(ByVal dateiname As String)
-        Dim dateiname_crypt As String = ""
-
-        dateiname_crypt = dateiname + ".wcf"
+        Dim dateiname_crypt As String = dateiname + ".wcf"
 
         Dim daten() As Byte
         Try
@@ -111,15 +109,15 @@ Module ganz_global
         Dim cryptoTransform As System.Security.Cryptography.ICryptoTransform
         Dim ms As System.IO.MemoryStream
         Dim cs As System.Security.Cryptography.CryptoStream
-        Dim n640 As System.Security.Cryptography.SymmetricAlgorithm
+        Dim tripleDes As System.Security.Cryptography.SymmetricAlgorithm
 
         Try
-            n640 = New System.Security.Cryptography.TripleDESCryptoServiceProvider
-            n640.Key = System.Convert.FromBase64String(crypt_key)
+            tripleDes = New System.Security.Cryptography.TripleDESCryptoServiceProvider
+            tripleDes.Key = System.Convert.FromBase64String(crypt_key)
             '64 bit initialisations key
-            n640.IV = System.Convert.FromBase64String(crypt_iv)
+            tripleDes.IV = System.Convert.FromBase64String(crypt_iv)
 
-            cryptoTransform = n640.CreateEncryptor(n640.Key, n640.IV)
+            cryptoTransform = tripleDes.CreateEncryptor(tripleDes.Key, tripleDes.IV)
 
             ms = New System.IO.MemoryStream
             'Code Startet
@@ -251,7 +249,7 @@ Module ganz_global
             Dim info As New ProcessStartInfo(Environment.GetFolderPath(Environment.SpecialFolder.Personal) + "\install.msi")
 
             Try
-                Dim p As Process = Process.Start(info)
+                Process.Start(info)
             Catch ex As Exception
                 fehlermeldung += " " + ex.Message
             End Try

@@ -1,5 +1,5 @@
 Public Class kaufkraftziel_ermitteln
-    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub kaufkraftziel_ermitteln_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         Dim mitte_bildschirm_breite,mitte_bildschirm_hoehe As Integer
         ' The Double result of / is rounded into the Integer.
         mitte_bildschirm_breite = Me.Width / 2
@@ -137,7 +137,7 @@ Public Class kaufkraftziel_ermitteln
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim kapital_spaeter, kaufkraft_spaeter, inflation As Double
-        Dim laufzeit_monate As Double
+        Dim laufzeit_jahre As Double
 
         ' Only emptiness is checked here; the numeric and sign checks are done in the Leave
         ' handlers.
@@ -163,12 +163,12 @@ Public Class kaufkraftziel_ermitteln
                     inflation = Me.TextBox2.Text
                     ' The term is in years, not months: years plus months/12, so 2 years and 6
                     ' months gives an exponent of 2.5.
-                    laufzeit_monate = (CInt(Me.TextBox3.Text)) + (CInt(Me.TextBox5.Text) / 12)
+                    laufzeit_jahre = (CInt(Me.TextBox3.Text)) + (CInt(Me.TextBox5.Text) / 12)
                     kapital_spaeter = 0
 
                     ' Compound inflation over that term. Example: 1,000 at 2 % for 2.5 years gives
                     ' 1000 * 1.02^2.5 ≈ 1,050.75.
-                    kapital_spaeter = kaufkraft_spaeter * ((1 + inflation / 100) ^ laufzeit_monate)
+                    kapital_spaeter = kaufkraft_spaeter * ((1 + inflation / 100) ^ laufzeit_jahre)
                     Me.TextBox4.Text = Format(kapital_spaeter, "#,##0.00")
 
                     Me.TextBox1.BackColor = Color.AliceBlue

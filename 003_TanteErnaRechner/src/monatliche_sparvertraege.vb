@@ -62,10 +62,10 @@ Public Class monatliche_sparvertraege
         Dim Laufzeit As Integer
         Dim Zinssatz As Double
         Dim rate As Double
-        Dim Anfangskapital As Double
+        Dim Endkapital As Double
         Dim jahre As Integer
         Dim monate As Integer
-        Dim stellen As Integer
+        Dim intervall As Integer
 
         ' Each check validates and reformats its input and returns True for the sought field, so
         ' the order only decides which error is shown first.
@@ -80,22 +80,22 @@ Public Class monatliche_sparvertraege
             Exit Sub
         End If
 
-        '*** Ermitteln der Stellen
+        '*** Ermitteln des Intervalls
         If RadioButton8.Checked Then
-            stellen = 1
+            intervall = 1
         ElseIf RadioButton7.Checked Then
-            stellen = 2
+            intervall = 2
         ElseIf RadioButton6.Checked Then
-            stellen = 3
+            intervall = 3
         Else
-            stellen = 4
+            intervall = 4
         End If
 
         ' The sought value keeps this 0, since its box is skipped below.
         Laufzeit = 0
         rate = 0
         Zinssatz = 0
-        Anfangskapital = 0
+        Endkapital = 0
 
         If RadioButton3.Checked = False Then
             If TextBox3.Text = "" And TextBox5.Text = "" Then
@@ -149,7 +149,7 @@ Public Class monatliche_sparvertraege
             End If
         End If
 
-        '*** Anfangskapital
+        '*** Endkapital
         If TextBox4.ReadOnly = False Then
             If Trim(TextBox4.Text) = "" Then
                 MsgBox("Eingabe erforderlich !", MsgBoxStyle.Critical)
@@ -157,14 +157,14 @@ Public Class monatliche_sparvertraege
                 TextBox4.Focus()
                 Exit Sub
             Else
-                Anfangskapital = CDbl(TextBox4.Text)
+                Endkapital = CDbl(TextBox4.Text)
             End If
         End If
 
         Select Case gesucht_wird
             Case 1
                 'Monatliche Sparrate
-                TextBox1.Text = Format(rate_monatlich(Zinssatz, stellen, Laufzeit, Anfangskapital), "")
+                TextBox1.Text = Format(rate_monatlich(Zinssatz, intervall, Laufzeit, Endkapital), "")
                 ' Clears the Silver error marking that a failed check may have left on the input
                 ' boxes.
                 TextBox2.BackColor = Color.AliceBlue
@@ -174,7 +174,7 @@ Public Class monatliche_sparvertraege
 
             Case 2
                 'Zinssatz
-                TextBox2.Text = Format(zinssatz_monatlich(rate, stellen, Laufzeit, Anfangskapital), "0.000")
+                TextBox2.Text = Format(zinssatz_monatlich(rate, intervall, Laufzeit, Endkapital), "0.000")
                 TextBox1.BackColor = Color.AliceBlue
                 TextBox3.BackColor = Color.AliceBlue
                 TextBox4.BackColor = Color.AliceBlue
@@ -182,7 +182,7 @@ Public Class monatliche_sparvertraege
 
             Case 3
                 'Laufzeit
-                Laufzeit = laufzeit_monatlich(rate, Zinssatz, stellen, Anfangskapital)
+                Laufzeit = laufzeit_monatlich(rate, Zinssatz, intervall, Endkapital)
 
                 ' Months in whole years; e.g. 45 months gives jahre 36 and monate 9, shown as 3
                 ' years and 9 months. jahre is always a multiple of 12, so the division below is
@@ -198,7 +198,7 @@ Public Class monatliche_sparvertraege
 
             Case 4
                 'Endkapital
-                TextBox4.Text = Format(endkapital_monatlich(rate, Zinssatz, stellen, Laufzeit), "#,##0.00")
+                TextBox4.Text = Format(endkapital_monatlich(rate, Zinssatz, intervall, Laufzeit), "#,##0.00")
                 TextBox1.BackColor = Color.AliceBlue
                 TextBox2.BackColor = Color.AliceBlue
                 TextBox3.BackColor = Color.AliceBlue
@@ -353,7 +353,7 @@ Public Class monatliche_sparvertraege
         End If
     End Function
 
-    '***** Anfangskapital
+    '***** Endkapital
     Private Function tb4_check() As Boolean
         ' A read-only box is the sought final capital and needs no input.
         If TextBox4.ReadOnly Then

@@ -2,9 +2,9 @@ Public Class nachladen
 
     Private Sub nachladen_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         ' Fenstergröße geändert
-        Dim hpos_ As Integer = CInt(Me.Width / 2)
-        Dim vpos_ As Integer = CInt((Me.Height - 34) / 2)
-        Me.Panel1.Location = New Point(hpos_ - 400, vpos_ - 300)
+        Dim hpos As Integer = CInt(Me.Width / 2)
+        Dim vpos As Integer = CInt((Me.Height - 34) / 2)
+        Me.Panel1.Location = New Point(hpos - 400, vpos - 300)
         hintergrund_setzen(Me.Hintergrund, Me.Width, Me.Height)
     End Sub
 
@@ -12,17 +12,17 @@ Public Class nachladen
 
         ' Nachladen
 
-        Dim angeklappt As Boolean
+        Dim geklappt As Boolean
 
         Try
             Dim MyWebClient As New System.Net.WebClient
             MyWebClient.DownloadFile("http://www.vendor.example/download/stafi/stafi/Install_StaFi.msi", pfad & "data\Install_StaFi.msi")
-            angeklappt = True
+            geklappt = True
         Catch ex As Exception
-            angeklappt = False
+            geklappt = False
         End Try
 
-        If angeklappt = True Then
+        If geklappt = True Then
 
             Try
                 Process.Start(New ProcessStartInfo(pfad & "data\Install_StaFi.msi"))

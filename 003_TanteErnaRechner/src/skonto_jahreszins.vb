@@ -1,5 +1,5 @@
 Public Class skonto_jahreszins
-    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub skonto_jahreszins_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         Dim x As Integer
         Dim y As Integer
         ' / yields a Double, and the assignment to Integer rounds it. This centres Panel1 within
@@ -7,7 +7,7 @@ Public Class skonto_jahreszins
         x = Me.Width / 2
         y = (Me.Height - 34) / 2
         Panel1.Location = New Point(x - Panel1.Width / 2, y - Panel1.Height / 2)
-        funktionen.hintergrund_setzen(Hintergrund, Me.Width, (Me.Height))
+        funktionen.hintergrund_setzen(Hintergrund, Me.Width, Me.Height)
     End Sub
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
         funktionen.ende_gelaende()
@@ -146,7 +146,7 @@ Public Class skonto_jahreszins
         Dim Zahlungsziel_m As Integer
         Dim Skonto As Double
         Dim Jahreszins As Double
-        Dim Interesse As Double
+        Dim Zinsbetrag As Double
         ' Text converts implicitly to Double. Only emptiness is checked in this handler, so the
         ' fields must already hold numeric text.
         Rech_Bet = TextBox1.Text                                             ' Inhalte uebernehmen
@@ -170,13 +170,13 @@ Public Class skonto_jahreszins
             TextBox5.Focus()
             Exit Sub
         End If
-        Interesse = 0
-        Interesse = Zahlungsziel_o - Zahlungsziel_m
-        Interesse = Skonto / Interesse
-        Interesse = Interesse * 365.0
+        Zinsbetrag = 0
+        Zinsbetrag = Zahlungsziel_o - Zahlungsziel_m
+        Zinsbetrag = Skonto / Zinsbetrag
+        Zinsbetrag = Zinsbetrag * 365.0
         ' Worked example: 1,000.00 at 2 % with terms of 30 and 10 days gives 20 / 20 = 1 per day,
         ' times 365 = 365, and 365 / 1,000 * 100 = 36.500 percent.
-        Jahreszins = Interesse / Rech_Bet * 100
+        Jahreszins = Zinsbetrag / Rech_Bet * 100
         TextBox4.Text = Format(Jahreszins, "0.000")
         ' After a successful calculation, any field still marked Silver is reset.
         TextBox1.BackColor = Color.AliceBlue                                 ' Hintergruende normalisieren

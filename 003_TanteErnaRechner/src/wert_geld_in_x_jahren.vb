@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 Public Class wert_geld_in_x_jahren
 
-    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub wert_geld_in_x_jahren_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         Dim breite As Integer
         Dim hoehe As Integer
         ' Division gives a Double; assigning it to the Integer rounds it. The panel stays centred
